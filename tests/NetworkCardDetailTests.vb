@@ -9,10 +9,6 @@ Public Class NetworkCardDetailTests
         program.Dispose()
     End Sub
 
-    Private Shared Function ColonMac(ByVal nic As NetworkInterface) As String
-        Return String.Join(":", nic.GetPhysicalAddress().GetAddressBytes().Select(Function(b) b.ToString("X2")))
-    End Function
-
     Private Function ResultRows() As String()
         Return detail.ListView2.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & "=" & i.SubItems(1).Text).ToArray()
     End Function
@@ -49,7 +45,7 @@ Public Class NetworkCardDetailTests
     Public Sub TheLocalTabListsEachAdapterWithItsColonMac()
         Dim nics As NetworkInterface() = NetworkInterface.GetAllNetworkInterfaces()
         Dim rows = detail.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text)))
-        Dim expected = nics.Select(Function(n) String.Join("|", n.Name, ColonMac(n), n.Supports(NetworkInterfaceComponent.IPv4).ToString(), n.Supports(NetworkInterfaceComponent.IPv6).ToString(), n.Description))
+        Dim expected = nics.Select(Function(n) String.Join("|", n.Name, ProgramWindow.ColonMac(n), n.Supports(NetworkInterfaceComponent.IPv4).ToString(), n.Supports(NetworkInterfaceComponent.IPv6).ToString(), n.Description))
         Assert.Equal(expected, rows)
     End Sub
 

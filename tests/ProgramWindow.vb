@@ -39,6 +39,10 @@ Friend Class ProgramWindow
         Raise(link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(link.Links(0)))
     End Sub
 
+    Public Shared Function ColonMac(ByVal nic As NetworkInterface) As String
+        Return String.Join(":", nic.GetPhysicalAddress().GetAddressBytes().Select(Function(b) b.ToString("X2")))
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         MessageCloser.Dispose()
         If MainForm IsNot Nothing Then MainForm.Dispose()
