@@ -6,7 +6,6 @@
 ' echo_uses writes the usage it holds to uses.xml in its working folder; downloads are kept while
 ' it runs. It has no address-to-country table, so donationware_download_countries names each
 ' place by the caller's address. A pass other than PASSWORD gets a SOAP Fault.
-Imports System.IO
 Imports System.Net
 Imports System.Xml.Serialization
 
