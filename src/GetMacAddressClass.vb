@@ -32,8 +32,9 @@ Public Class GetMacAddressClass
             Dim mac_address(5) As Byte
             Dim mac_address_len As Integer = mac_address.Length
             ' SendARP overwrites mac_address_len with the number of bytes it filled, so the next
-            ' line formats only those bytes.
-            SendARP(IPv4AddressBytesToInteger(ipaddress), 0, mac_address, mac_address_len)
+            ' line formats only those bytes. A failure code is raised as the error it names.
+            Dim result As Integer = SendARP(IPv4AddressBytesToInteger(ipaddress), 0, mac_address, mac_address_len)
+            If result <> 0 Then Throw New System.ComponentModel.Win32Exception(result)
             GetMacAddress = BitConverter.ToString(mac_address, 0, mac_address_len)
 
         Catch ex As Exception

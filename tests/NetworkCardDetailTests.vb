@@ -155,9 +155,9 @@ Public Class NetworkCardDetailTests
     End Sub
 
     <Fact>
-    Public Sub AnIPv4AddressInNoTableGivesNothing()
+    Public Sub AnIPv4AddressThatDoesNotAnswerSaysInvalidInput()
         Assert.Equal("", Retrieve("127.0.0.2"))
-        Assert.Empty(program.Messages)
+        Assert.StartsWith("Invalid Input : 127.0.0.2", Assert.Single(program.Messages))
     End Sub
 
     <Fact>
