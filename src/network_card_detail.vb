@@ -112,7 +112,11 @@ Public Class network_card_detail
 
 
             Dim mac_arry As String() = (mac.Split(":"))
-            ' Any other group count goes on unchanged, with no specification row.
+            ' Six or eight groups, each starting with two hex digits, are needed; other input is refused.
+            If Not (mac_arry.Count = 6 OrElse mac_arry.Count = 8) OrElse mac_arry.Any(Function(g) g.Length < 2 OrElse Not (Uri.IsHexDigit(g(0)) AndAlso Uri.IsHexDigit(g(1)))) Then
+                MsgBox("Invalid Input : " & mac, MsgBoxStyle.Information)
+                Return
+            End If
             If mac_arry.Count = 6 Then
                 Call Add_items("Specification", "48 Bits")
                 mac_arry = convert48bitsto64bitsmac(mac_arry)

@@ -139,6 +139,16 @@ Public Class NetworkCardDetailTests
         Assert.Equal("021A 2B3C 4D5E 6F70 /64", AddressFields())
     End Sub
 
+    <Fact>
+    Public Sub ComputeNowRefusesAMacItCannotRead()
+        For Each mac As String In {"02-FC-00-00-00-01", "2:FC:00:00:00:01", "02:FC:00:00:00:0G"}
+            ComputeNow(mac)
+            Assert.Equal("Invalid Input : " & mac, program.Messages.Last())
+        Next
+        Assert.Equal(3, program.Messages.Count)
+        Assert.Equal("FFFF FFFF FFFF FFFF /64", AddressFields())
+    End Sub
+
     Private Function Retrieve(ByVal target As String) As String
         detail.TextBox_target.Text = target
         ProgramWindow.ClickLink(detail.LinkLabel_get_mac_domain)
