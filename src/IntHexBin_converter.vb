@@ -1,9 +1,9 @@
 Public Class IntHexBin_converter
 
     Shared Function IntToBin(ByVal i As Integer) As String
-        ' The binary digits are reread as a decimal number so they can be padded to four digits.
-        ' For example, 5 gives "101", then "0101". Only 0 to 2047 fit in Integer this way.
-        Return String.Format("{0:0000}", CInt(Convert.ToString(i, 2)))
+        ' The binary digits are padded to at least four digits.
+        ' For example, 5 gives "101", then "0101".
+        Return Convert.ToString(i, 2).PadLeft(4, "0"c)
     End Function
 
     Shared Function IntToHex(ByVal i As Integer) As String

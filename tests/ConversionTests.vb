@@ -19,6 +19,7 @@ Public Class ConversionTests
         Assert.Equal("0101", IntHexBin_converter.IntToBin(5))
         Assert.Equal("FF", IntHexBin_converter.IntToHex(255))
         Assert.Equal("1010", IntHexBin_converter.HexToBin("a"))
+        Assert.Equal("10000000000", IntHexBin_converter.HexToBin("400"))
         Assert.Equal("E", IntHexBin_converter.BinToHex("1110"))
     End Sub
 
