@@ -70,6 +70,8 @@ Public Class GetMacAddressClass
             For Each theResult As ManagementObject In theCollectionOfResults
                 strmac = theResult("MacAddress").ToString
             Next
+            theCollectionOfResults.Dispose()
+            theSearcher.Dispose()
 
         Catch ex As Exception
             MsgBox("Invalid Input : " & ComputerName & vbCrLf & ex.Message, MsgBoxStyle.Information)

@@ -22,6 +22,7 @@ Public Class ObjectQuery
 End Class
 
 Public Class ManagementObjectSearcher
+    Inherits System.ComponentModel.Component
     Private Const AdapterQuery As String = "SELECT * FROM Win32_NetworkAdapterConfiguration WHERE IPEnabled = 1"
     Private ReadOnly scope As ManagementScope
     Private ReadOnly query As ObjectQuery
@@ -55,7 +56,7 @@ Public Class ManagementObjectSearcher
 End Class
 
 Public Class ManagementObjectCollection
-    Implements IEnumerable
+    Implements IEnumerable, IDisposable
 
     Private ReadOnly results As List(Of ManagementObject)
 
@@ -66,6 +67,10 @@ Public Class ManagementObjectCollection
     Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
         Return results.GetEnumerator()
     End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        results.Clear()
+    End Sub
 End Class
 
 Public Class ManagementObject
