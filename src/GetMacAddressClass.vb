@@ -23,11 +23,9 @@ Public Class GetMacAddressClass
 
 
     Shared Function GetMacAddress(ByVal IPv4address As String) As String
-        Dim strMac As String = String.Empty
         GetMacAddress = ""
 
         Try
-            Dim Hostentry As System.Net.IPHostEntry = Nothing
             Dim ipaddress As IPAddress = IPAddress.Parse(IPv4address)
             Dim mac_address(5) As Byte
             Dim mac_address_len As Integer = mac_address.Length
