@@ -80,7 +80,7 @@ Public Class GetMacAddressClass
 
     End Function
 
-    Shared Function GetThisComputerMACAddress_ipv4ipv63() As String
+    Shared Function GetThisComputerMACAddress() As String
 
         Dim nics As NetworkInterface() = NetworkInterface.GetAllNetworkInterfaces()
         Dim builder As New StringBuilder()

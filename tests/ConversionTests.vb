@@ -5,7 +5,7 @@ Public Class ConversionTests
 
     <Fact>
     Public Sub ThisComputersMacsAndDescriptionsAsText()
-        Dim text As String = GetMacAddressClass.GetThisComputerMACAddress_ipv4ipv63()
+        Dim text As String = GetMacAddressClass.GetThisComputerMACAddress()
         Dim listed As String = String.Concat(NetworkInterface.GetAllNetworkInterfaces().Select(Function(n) n.GetPhysicalAddress().ToString() & Environment.NewLine & n.Description & Environment.NewLine))
         Assert.Equal(GetMacAddressClass.string_filter(listed), text)
     End Sub
