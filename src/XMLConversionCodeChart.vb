@@ -14,11 +14,9 @@ Public Class XMLConversionCodeChart
         Dim ip_table As DataTable
         ip_table = dataset.Tables.Add("coverter")
 
-        Dim ip_table_columns As DataTable = ip_table
-        ip_table_columns.Columns.Add("decimal", System.Type.GetType("System.String"))
-        ip_table_columns.Columns.Add("hex", System.Type.GetType("System.String"))
-        ip_table_columns.Columns.Add("binary", System.Type.GetType("System.String"))
-        ip_table_columns = Nothing
+        ip_table.Columns.Add("decimal", System.Type.GetType("System.String"))
+        ip_table.Columns.Add("hex", System.Type.GetType("System.String"))
+        ip_table.Columns.Add("binary", System.Type.GetType("System.String"))
 
 
         Dim i As Integer
