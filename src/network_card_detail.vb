@@ -34,7 +34,7 @@ Public Class network_card_detail
                         convert_to_real_mac += ":"
                         inc_result = 0
                     Else
-                        inc_result += +1
+                        inc_result += 1
                     End If
                 Next
             End If
@@ -56,7 +56,7 @@ Public Class network_card_detail
                     convert_to_readable_bin_mac += ":"
                     inc_result = 0
                 Else
-                    inc_result += +1
+                    inc_result += 1
                 End If
             Next
         End If
@@ -111,7 +111,7 @@ Public Class network_card_detail
         If mac.Length > 0 Then
 
 
-            Dim mac_arry As String() = (mac.Split(":"))
+            Dim mac_arry As String() = mac.Split(":")
             ' Six or eight groups, each starting with two hex digits, are needed; other input is refused.
             If Not (mac_arry.Count = 6 OrElse mac_arry.Count = 8) OrElse mac_arry.Any(Function(g) g.Length < 2 OrElse Not (Uri.IsHexDigit(g(0)) AndAlso Uri.IsHexDigit(g(1)))) Then
                 MsgBox("Invalid Input : " & mac, MsgBoxStyle.Information)
@@ -248,7 +248,7 @@ Public Class network_card_detail
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-        Dim computer_name As String = My.Computer.Name.ToString
+        Dim computer_name As String = My.Computer.Name
         Me.TextBox_target.Text = computer_name
     End Sub
 
@@ -279,7 +279,7 @@ Public Class network_card_detail
         If ListView2.SelectedItems.Count = 0 Then
             Return
         End If
-        Dim clip As String = ListView2.SelectedItems.Item(0).SubItems(1).Text.ToString.Trim
+        Dim clip As String = ListView2.SelectedItems.Item(0).SubItems(1).Text.Trim
         My.Computer.Clipboard.SetText(clip.ToUpper)
     End Sub
 End Class
