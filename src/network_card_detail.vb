@@ -220,8 +220,8 @@ Public Class network_card_detail
 
         ' There is no separator before the last field because ipv6_set09 already starts with "/".
         ' The result looks like FE80:0000:0000:0000:021A:2BFF:FE3C:4D5E/64.
-        Dim lasted As String = String.Format("{0}:{1}:{2}:{3}:{4}:{5}:{6}:{7}{8}", ipv6_set01.Text, ipv6_set02.Text, ipv6_set03.Text, ipv6_set04.Text, ipv6_set05.Text, ipv6_set06.Text, ipv6_set07.Text, ipv6_set08.Text, ipv6_set09.Text)
-        My.Computer.Clipboard.SetText(lasted.ToUpper)
+        Dim ipv6_address As String = String.Format("{0}:{1}:{2}:{3}:{4}:{5}:{6}:{7}{8}", ipv6_set01.Text, ipv6_set02.Text, ipv6_set03.Text, ipv6_set04.Text, ipv6_set05.Text, ipv6_set06.Text, ipv6_set07.Text, ipv6_set08.Text, ipv6_set09.Text)
+        My.Computer.Clipboard.SetText(ipv6_address.ToUpper)
 
     End Sub
 
